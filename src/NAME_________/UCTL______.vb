@@ -559,9 +559,9 @@ Public Property PRP_日付表示_背景色() As Color
         Next
         ' The width is cut to a multiple of 7 plus 2 and the height to a multiple of 9. 145 x 140
         ' gives panels of 142 x 135.
-        Dim w_width As Integer = SET_カレンダーサイズ.Width \ 7 * 7
+        Dim w_width As Integer = (SET_カレンダーサイズ.Width \ 7) * 7
         w_width += 2
-        Dim w_height As Integer = SET_カレンダーサイズ.Height \ 9 * 9
+        Dim w_height As Integer = (SET_カレンダーサイズ.Height \ 9) * 9
         ' The size is set twice, first to 100 x 100 and then to the grid size.
         Me.Size = New Size(100, 100)
         Me.Size = New Size(w_width * SET_表示月数_横, w_height * SET_表示月数_縦)
