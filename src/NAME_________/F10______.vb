@@ -27,8 +27,10 @@ Public Class F10_記録メイン
     ''' </summary>
     Private Sub F10_記録メイン_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
-            My.Settings.変数_メインの画面サイズ = Me.Size
-            My.Settings.変数_メインの画面位置 = Me.Location
+            ' A minimized or maximized form keeps its normal place and size in RestoreBounds.
+            Dim 通常時 As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
+            My.Settings.変数_メインの画面サイズ = 通常時.Size
+            My.Settings.変数_メインの画面位置 = 通常時.Location
             Me.XM_記録ファイル.XMLCRATE(Me.DT_記録, Me.P_記録ファイル)
         Catch ex As Exception
             MessageBox.Show(Me, "保存エラーが発生しました 詳細理由=" & ex.Message)

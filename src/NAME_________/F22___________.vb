@@ -33,8 +33,10 @@ Public Class F22_画像ファイル連続表示
     End Sub
 
     Private Sub F22_画像ファイル連続表示_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        My.Settings.変数_F22の画面サイズ = Me.Size
-        My.Settings.変数_F22の画面位置 = Me.Location
+        ' A minimized or maximized form keeps its normal place and size in RestoreBounds.
+        Dim 通常時 As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
+        My.Settings.変数_F22の画面サイズ = 通常時.Size
+        My.Settings.変数_F22の画面位置 = 通常時.Location
     End Sub
 
     Private Sub 選択位置のチェック()
@@ -56,12 +58,17 @@ Public Class F22_画像ファイル連続表示
 
     Private Sub 表示切り替え()
         ' Cleared first so a failed load leaves the box blank, not the previous image.
+        Dim 前の画像 As Image = PIC_表示画像.Image
         PIC_表示画像.Image = Nothing
+        If 前の画像 IsNot Nothing Then 前の画像.Dispose()
         Try
-            Dim ファイルストリーム = New System.IO.FileStream(CStr(PRP_イメージリスト(表示中)), IO.FileMode.Open, IO.FileAccess.Read)
-            Dim BITMAP As New Bitmap(ファイルストリーム)             ' ビットマップとして読み込み
-            PIC_表示画像.Image = BITMAP
-            ファイルストリーム.Close()
+            Using ファイルストリーム = New System.IO.FileStream(CStr(PRP_イメージリスト(表示中)), IO.FileMode.Open, IO.FileAccess.Read)
+                Using 読込画像 As New Bitmap(ファイルストリーム)             ' ビットマップとして読み込み
+                    ' A copy, so the shown image no longer needs the stream once it is closed.
+                    Dim BITMAP As New Bitmap(読込画像)
+                    PIC_表示画像.Image = BITMAP
+                End Using
+            End Using
             ' Raised only after a successful load.
             RaiseEvent EVENT_表示画像の変更(表示中)
         Catch ex As Exception

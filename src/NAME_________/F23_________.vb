@@ -47,8 +47,10 @@ Public Class F23_動画ファイル再生
     '  フォームを閉じた時の処理
     '########################################################################################
     Private Sub F23_動画ファイル再生_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        My.Settings.変数_F23の画面サイズ = Me.Size
-        My.Settings.変数_F23の画面位置 = Me.Location
+        ' A minimized or maximized form keeps its normal place and size in RestoreBounds.
+        Dim 通常時 As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
+        My.Settings.変数_F23の画面サイズ = 通常時.Size
+        My.Settings.変数_F23の画面位置 = 通常時.Location
     End Sub
 
     Private Sub F23_位置ボタン状態()
@@ -194,19 +196,18 @@ Public Class F23_動画ファイル再生
 
         ' CopyFromScreen takes the pixels currently on screen, so any window covering the player
         ' ends up in the image.
-        Dim bmp As New Bitmap(AxWindowsMediaPlayer1.ClientRectangle.Width, AxWindowsMediaPlayer1.ClientRectangle.Height)
-        Dim g As Graphics = Graphics.FromImage(bmp)
+        Using bmp As New Bitmap(AxWindowsMediaPlayer1.ClientRectangle.Width, AxWindowsMediaPlayer1.ClientRectangle.Height)
+            Using g As Graphics = Graphics.FromImage(bmp)
+                g.CopyFromScreen(AxWindowsMediaPlayer1.PointToScreen(AxWindowsMediaPlayer1.ClientRectangle.Location), New Point(0, 0), bmp.Size)
+            End Using
 
-        g.CopyFromScreen(AxWindowsMediaPlayer1.PointToScreen(AxWindowsMediaPlayer1.ClientRectangle.Location), New Point(0, 0), bmp.Size)
-        g.Dispose()
+            '動画ファイルパスの設定
+            Dim リストファイル作成_動画ファイルパス As String = AxWindowsMediaPlayer1.URL
+            リストファイル作成_動画ファイルパス = リストファイル作成_動画ファイルパス & ".IMAGE"
 
-        '動画ファイルパスの設定
-        Dim リストファイル作成_動画ファイルパス As String = AxWindowsMediaPlayer1.URL
-        リストファイル作成_動画ファイルパス = リストファイル作成_動画ファイルパス & ".IMAGE"
-
-        'キャプチャ画像を保存する
-        bmp.Save(リストファイル作成_動画ファイルパス, System.Drawing.Imaging.ImageFormat.Jpeg)
-        bmp.Dispose()
+            'キャプチャ画像を保存する
+            bmp.Save(リストファイル作成_動画ファイルパス, System.Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
 
         ' The event gets the video path, while the image is written as a JPEG beside it, e.g.
         ' "a.mp4" becomes "a.mp4.IMAGE".

@@ -28,10 +28,10 @@ Public Class UCTL_PANEL_10
    Private Sub パネル描画(g As Graphics)
       'コントロールの内側で、枠線の分だけ少し小さくする
       Dim r As Rectangle = Me.ClientRectangle
+      r.Inflate(-2, -2)
       If r.Width <= 0 Or r.Height <= 0 Then    ' 幅や高さが０以下ならば中止
          Return
       End If
-      r.Inflate(-2, -2)
       '少し明るい色でコントロール全体を塗りつぶす
       ' 少し明るい色
       Dim gb As New LinearGradientBrush(r, Me.BackColor, Color.White, LinearGradientMode.ForwardDiagonal)
@@ -45,10 +45,14 @@ Public Class UCTL_PANEL_10
       '幅と高さを-1にすることで、内側に境界線が描画されるため、
       'コントロールの内側から２ドットを描画するようになる
       r.Inflate(1, 1)
-      g.DrawRectangle(New Pen(Color.White, 1), r)
+      Dim pw As New Pen(Color.White, 1)
+      g.DrawRectangle(pw, r)
+      pw.Dispose()
       'コントロールの端２ドットをBackColorで描画
       r.Inflate(1, 1)
-      g.DrawRectangle(New Pen(Me.BackColor, 1), r)
+      Dim pb As New Pen(Me.BackColor, 1)
+      g.DrawRectangle(pb, r)
+      pb.Dispose()
 
       'テキスト描画
       Dim sb As New SolidBrush(Me.ForeColor)

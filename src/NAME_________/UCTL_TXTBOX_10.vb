@@ -322,9 +322,9 @@ Public Class UCTL_TXTBOX_10
                 If IsNumeric(Me.Text) = True Then
                     ' Only typed keys are checked in KeyPress; text set through Text arrives only
                     ' here. For mode 1, "0" or "00" is cleared, and the resulting empty text is
-                    ' not numeric, so the handler stops there. CLng throws OverflowException
-                    ' outside the Long range, e.g. for 20 digits.
-                    If CLng(Me.Text) = 0 Then
+                    ' not numeric, so the handler stops there. CDbl takes any numeric text, e.g.
+                    ' 20 digits, without overflow.
+                    If CDbl(Me.Text) = 0 Then
                         Me.Text = ""
                     End If
                 End If

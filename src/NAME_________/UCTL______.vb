@@ -31,10 +31,9 @@ Public Class UCTL_カレンダー
     Private SET_祝日_背景色 As Color = Color.Red
     Private SET_祝日_フォント As Font = Me.Font
     ''' <summary>
-    ''' This defaults to today, not the 1st of the month, until PRP_表示開始年月 is set. SUB_カレンダーの表示 cuts
-    ''' its own copy to the 1st.
+    ''' This defaults to the 1st of this month, like every start that PRP_表示開始年月 sets.
     ''' </summary>
-    Private SET_表示開始年月 As Date = Now.Date
+    Private SET_表示開始年月 As Date = DateSerial(Now.Year, Now.Month, 1)
         Private SET_表示月数_横 As Integer = 1
         Private SET_表示月数_縦 As Integer = 1
         Private SET_選択日_日付 As Date = Now.Date
@@ -555,6 +554,7 @@ Public Property PRP_日付表示_背景色() As Color
             W_解体 = Me.Controls(ic)
             If TypeOf (W_解体) Is Panel Then
                 Me.Controls.RemoveAt(ic)
+                W_解体.Dispose()
             End If
         Next
         ' The width is cut to a multiple of 7 plus 2 and the height to a multiple of 9. 145 x 140

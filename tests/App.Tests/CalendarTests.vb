@@ -49,5 +49,9 @@ Public Class CalendarTests
         cal.PRP_選択日_日付 = New Date(2026, 3, 10)
         Assert.That(cal.PRP_表示開始年月, [Is].EqualTo(New Date(2025, 12, 1)))
         Assert.That(DayCell(cal, New Date(2026, 3, 10)).BackColor, [Is].EqualTo(cal.PRP_選択日_背景色))
+        ' With its default start (this month), early next month is outside the one month shown.
+        Dim nextMonth = New Date(Today.Year, Today.Month, 1).AddMonths(1)
+        Dim own As New UCTL_カレンダー With {.PRP_選択日_日付 = nextMonth}
+        Assert.That(own.PRP_表示開始年月, [Is].EqualTo(nextMonth))
     End Sub
 End Class

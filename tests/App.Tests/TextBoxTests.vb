@@ -28,6 +28,8 @@ Public Class TextBoxTests
         Assert.That(Refused(box, "0"), [Is].Empty)
         box.Text = "00"
         Assert.That(box.Text, [Is].Empty)
+        box.Text = "12345678901234567890"
+        Assert.That(box.Text, [Is].EqualTo("12345678901234567890"))
     End Sub
 
     <Test>
