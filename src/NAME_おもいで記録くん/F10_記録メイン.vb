@@ -182,8 +182,7 @@ Public Class F10_記録メイン
     ''' ヘルプ
     ''' </summary>
     Private Sub BTN_ヘルプ_Click(sender As System.Object, e As System.EventArgs) Handles BTN_ヘルプ.Click
-        Dim p As String = "https://help-site.example"
-        Process.Start(p)
+        Process.Start("https://help-site.example")
     End Sub
 
     Private Sub FUNC_選択日_再表示(ByVal 選択日付 As System.DateTime) Handles UctL_カレンダー1.EVENT_DATE_SELECT

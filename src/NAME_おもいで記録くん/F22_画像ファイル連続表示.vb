@@ -65,8 +65,7 @@ Public Class F22_画像ファイル連続表示
             Using ファイルストリーム = New System.IO.FileStream(CStr(PRP_イメージリスト(表示中)), IO.FileMode.Open, IO.FileAccess.Read)
                 Using 読込画像 As New Bitmap(ファイルストリーム)             ' ビットマップとして読み込み
                     ' A copy, so the shown image no longer needs the stream once it is closed.
-                    Dim BITMAP As New Bitmap(読込画像)
-                    PIC_表示画像.Image = BITMAP
+                    PIC_表示画像.Image = New Bitmap(読込画像)
                 End Using
             End Using
             ' Raised only after a successful load.

@@ -201,12 +201,8 @@ Public Class F23_動画ファイル再生
                 g.CopyFromScreen(AxWindowsMediaPlayer1.PointToScreen(AxWindowsMediaPlayer1.ClientRectangle.Location), New Point(0, 0), bmp.Size)
             End Using
 
-            '動画ファイルパスの設定
-            Dim リストファイル作成_動画ファイルパス As String = AxWindowsMediaPlayer1.URL
-            リストファイル作成_動画ファイルパス = リストファイル作成_動画ファイルパス & ".IMAGE"
-
             'キャプチャ画像を保存する
-            bmp.Save(リストファイル作成_動画ファイルパス, System.Drawing.Imaging.ImageFormat.Jpeg)
+            bmp.Save(AxWindowsMediaPlayer1.URL & ".IMAGE", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
 
         ' The event gets the video path, while the image is written as a JPEG beside it, e.g.

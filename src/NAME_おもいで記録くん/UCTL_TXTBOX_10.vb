@@ -224,10 +224,10 @@ Public Class UCTL_TXTBOX_10
                     ' FindForm returns Nothing if the box is not on a form, and the call then
                     ' throws. Wrap is False here, so Enter on the last control does nothing; mode
                     ' 1 passes True and returns to the first control.
-                    Call FindForm.SelectNextControl(CType(Me, System.Windows.Forms.Control), _
+                    Call FindForm.SelectNextControl(Me, _
                     True, True, True, False)
                 Case 1  '終端の場合、先頭へ
-                    Call FindForm.SelectNextControl(CType(Me, System.Windows.Forms.Control), _
+                    Call FindForm.SelectNextControl(Me, _
                     True, True, True, True)
                 Case 2  '何もしない
             End Select
@@ -285,12 +285,11 @@ Public Class UCTL_TXTBOX_10
                     Next
                 Case 3  '全角
                     For i As Integer = 0 To e.KeyChar.ToString.Length - 1
-                        Dim str = CStr(e.KeyChar)
                         Dim sjis = System.Text.Encoding.GetEncoding("Shift_JIS")
                         ' Full-width characters take 2 bytes in Shift_JIS, while ASCII and
                         ' half-width katakana take 1, so only full-width passes. A character
                         ' Shift_JIS cannot map is replaced by one byte and so rejected.
-                        If sjis.GetByteCount(str) <> 2 Then
+                        If sjis.GetByteCount(e.KeyChar.ToString) <> 2 Then
                             '何もしない
                             e.Handled = True
                             Return

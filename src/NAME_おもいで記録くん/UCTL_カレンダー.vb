@@ -657,7 +657,6 @@ Public Property PRP_日付表示_背景色() As Color
         Dim w_開始座標 As New Point(0, 0)
         Dim w_lab座標 As Point
         w_開始座標.Y += W_情報.Size.Height
-        Dim w_下部確保 As Boolean = False
         w_lab座標.X = 0
         ' Using / yields a Double, and assigning it to an Integer rounds it. With a 135 px panel
         ' and title and tail both 20, (135 - 40) / 7 = 13.57 becomes 14. The width is (142 - 2) /
@@ -706,14 +705,10 @@ Public Property PRP_日付表示_背景色() As Color
             Next ix
 
         Dim w_列 As Integer = 0
-        Dim w_横数 As Integer = 0
-        Dim w_出力済 As Boolean
-        Dim w_行 As Integer
         Dim w_日付ラベル As Label
         ' 6 rows of 7 gives 42 cells, LAB_日付_00 to LAB_日付_41. The widest month starts on a
         ' Saturday and has 31 days, filling cells 6 to 36, so it always fits.
         For w_縦 As Integer = 0 To 5
-            w_出力済 = False
             w_lab座標.X = 0
             w_開始座標.Y += w_曜日Height
             For w_横 As Integer = 0 To 6
@@ -848,7 +843,6 @@ Public Property PRP_日付表示_背景色() As Color
 
         'カレンダー表示
         Dim w_日付 As Date
-        Dim w_曜日 As Integer
         Dim w_見出し As String
         Dim w_位置 As Integer
         Dim w_下線 As Integer = 2

@@ -66,14 +66,14 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			Dim iCookie As Integer
 			' The cookie returned here is the only handle Unadvise accepts later. If Advise
 			' throws, the helper never reaches the list.
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			' Only this one field is set on the helper. Its other event fields stay Nothing, which
 			' is what lets remove tell event kinds apart.
 			helper.m_OpenStateChangeDelegate = e
 			' The helper is listed only after Advise has succeeded, so every listed helper has a
 			' live cookie.
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -138,10 +138,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_PlayStateChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -186,10 +186,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_AudioLanguageChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -233,10 +233,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_StatusChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -280,10 +280,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_ScriptCommandDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -327,10 +327,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_NewStreamDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -374,10 +374,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_DisconnectDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -421,10 +421,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_BufferingDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -468,10 +468,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_ErrorDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -515,10 +515,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_WarningDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -562,10 +562,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_EndOfStreamDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -609,10 +609,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_PositionChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -656,10 +656,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MarkerHitDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -704,10 +704,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_DurationUnitChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -752,10 +752,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_CdromMediaChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -799,10 +799,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_PlaylistChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -847,10 +847,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_CurrentPlaylistChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -895,10 +895,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_CurrentPlaylistItemAvailableDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -942,10 +942,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -990,10 +990,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_CurrentMediaItemAvailableDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1038,10 +1038,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_CurrentItemChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1086,10 +1086,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaCollectionChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1134,10 +1134,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaCollectionAttributeStringAddedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1182,10 +1182,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaCollectionAttributeStringRemovedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1230,10 +1230,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaCollectionAttributeStringChangedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1278,10 +1278,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_PlaylistCollectionChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1326,10 +1326,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_PlaylistCollectionPlaylistAddedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1374,10 +1374,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_PlaylistCollectionPlaylistRemovedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1422,10 +1422,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_PlaylistCollectionPlaylistSetAsDeletedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1469,10 +1469,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_ModeChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1516,10 +1516,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaErrorDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1564,10 +1564,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_OpenPlaylistSwitchDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1611,10 +1611,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_DomainChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1659,10 +1659,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_StringCollectionChangeDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1707,10 +1707,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaCollectionMediaAddedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
@@ -1755,10 +1755,10 @@ Friend NotInheritable Class _WMPCoreEvents_EventProvider
 			
 			Dim helper As _WMPCoreEvents_SinkHelper = New _WMPCoreEvents_SinkHelper()
 			Dim iCookie As Integer
-			m_ConnectionPoint.Advise(CType(helper, Object), iCookie)
+			m_ConnectionPoint.Advise(helper, iCookie)
 			helper.m_dwCookie = iCookie
 			helper.m_MediaCollectionMediaRemovedDelegate = e
-			m_aEventSinkHelpers.Add(CType(helper, Object))
+			m_aEventSinkHelpers.Add(helper)
 		End SyncLock
 	End Sub
 	''' <summary>
