@@ -67,7 +67,7 @@ Public Class UCTL_カレンダー
 #End Region
 #Region "　　コントロールプロパティ"
 
-    <Description("１個のｶﾚﾝﾀﾞｰのサイズ(ｺﾝﾄｰﾛｰﾙのｻｲｽﾞが変動します)")> _
+    <Description(DESC_カレンダーサイズ)> _
   Public Property PRP_カレンダーサイズ() As Size
         Get
             Return SET_カレンダーサイズ
@@ -98,7 +98,7 @@ Public Class UCTL_カレンダー
         End Set
     End Property
 
-    <Description("横表示するカレンダーの数")> _
+    <Description(DESC_表示月数_横)> _
     Public Property PRP_表示月数_横() As Integer
         Get
             Return SET_表示月数_横
@@ -113,7 +113,7 @@ Public Class UCTL_カレンダー
         End Set
     End Property
 
-    <Description("縦表示するカレンダーの数")> _
+    <Description(DESC_表示月数_縦)> _
     Public Property PRP_表示月数_縦() As Integer
         Get
             Return SET_表示月数_縦
@@ -127,7 +127,7 @@ Public Class UCTL_カレンダー
         End Set
     End Property
 
-    <Description("先頭に表示する年月を指定")> _
+    <Description(DESC_表示開始年月)> _
     Public Property PRP_表示開始年月() As Date
         Get
             Return SET_表示開始年月
