@@ -31,7 +31,7 @@ Public Class F10_記録メイン
             Dim 通常時 As Rectangle = If(Me.WindowState = FormWindowState.Normal, Me.Bounds, Me.RestoreBounds)
             My.Settings.変数_メインの画面サイズ = 通常時.Size
             My.Settings.変数_メインの画面位置 = 通常時.Location
-            Me.XM_記録ファイル.XMLCRATE(Me.DT_記録, Me.P_記録ファイル)
+            Me.XM_記録ファイル.XMLCREATE(Me.DT_記録, Me.P_記録ファイル)
         Catch ex As Exception
             MessageBox.Show(Me, "保存エラーが発生しました 詳細理由=" & ex.Message)
         End Try
@@ -44,7 +44,7 @@ Public Class F10_記録メイン
         ' An empty file is written first so the read below always has a file to open.
         If System.IO.File.Exists(Me.P_記録ファイル) = False Then
             Me.DT_記録.Clear()
-            Me.XM_記録ファイル.XMLCRATE(Me.DT_記録, Me.P_記録ファイル)
+            Me.XM_記録ファイル.XMLCREATE(Me.DT_記録, Me.P_記録ファイル)
         End If
         Me.DT_記録.Clear()
         Me.XM_記録ファイル.XMREAD(Me.DT_記録, Me.P_記録ファイル)
@@ -128,21 +128,21 @@ Public Class F10_記録メイン
     ''' </summary>
     ''' <param name="選択日付">選択された日付</param>
     Private Sub サブ画面で登録実施_編集(ByVal 選択日付 As System.DateTime) Handles UctL_カレンダー1.EVENT_DATE_DOUBLECLICK
-        Dim LS_F30 As New F20_記録サブ
-        LS_F30.Owner = Me
-        LS_F30.PRP_依頼_記録日 = 選択日付
+        Dim LS_F20 As New F20_記録サブ
+        LS_F20.Owner = Me
+        LS_F20.PRP_依頼_記録日 = 選択日付
         ' The sub form gets the same table object, so its changes land in the table saved on
         ' close.
-        LS_F30.PRP_依頼_記録テーブル = Me.DT_記録
+        LS_F20.PRP_依頼_記録テーブル = Me.DT_記録
         Me.Visible = False
         Try
             Try
-                LS_F30.ShowDialog()
+                LS_F20.ShowDialog()
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try
         Finally
-            LS_F30.Dispose()
+            LS_F20.Dispose()
         End Try
         Me.Visible = True
         ' The list and highlights are rebuilt after the sub form closes to show its changes.
@@ -160,19 +160,19 @@ Public Class F10_記録メイン
         End If
         ' Grid columns are not sortable, so the grid row index is also the index into the view.
         With Me.DV_記録表示(Me.DG_登録データ一覧.CurrentCell.RowIndex).Row
-            Dim LS_F30 As New F20_記録サブ
-            LS_F30.Owner = Me
-            LS_F30.PRP_依頼_記録日 = CDate(.Item("記録日"))
-            LS_F30.PRP_依頼_記録テーブル = Me.DT_記録
+            Dim LS_F20 As New F20_記録サブ
+            LS_F20.Owner = Me
+            LS_F20.PRP_依頼_記録日 = CDate(.Item("記録日"))
+            LS_F20.PRP_依頼_記録テーブル = Me.DT_記録
             Me.Visible = False
             Try
                 Try
-                    LS_F30.ShowDialog()
+                    LS_F20.ShowDialog()
                 Catch ex As Exception
                     MessageBox.Show(ex.Message)
                 End Try
             Finally
-                LS_F30.Dispose()
+                LS_F20.Dispose()
             End Try
             Me.Visible = True
         End With

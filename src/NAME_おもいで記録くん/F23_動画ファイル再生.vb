@@ -6,7 +6,7 @@ Public Class F23_動画ファイル再生
     ''' </summary>
     Public Property PRP_動画ファイルリスト As ArrayList
     Public Property PRP_選択ファイル名 As String = ""
-    Private F23_選択画像位置 As Integer = 0
+    Private F23_選択動画位置 As Integer = 0
 
     '########################################################################################
     '  デリゲート
@@ -28,12 +28,12 @@ Public Class F23_動画ファイル再生
         Me.Location = My.Settings.変数_F23の画面位置
 
         'フォームを開いた際に選択されているファイルを表示
-        F23_選択画像位置 = 0
+        F23_選択動画位置 = 0
         For i As Integer = 0 To PRP_動画ファイルリスト.Count - 1
             ' Names are compared case-insensitively. With no match the index stays 0, and with an
             ' empty list the display call fails and shows the error box.
             If PRP_選択ファイル名.ToUpper = PRP_動画ファイルリスト(i).ToString.ToUpper Then
-                F23_選択画像位置 = i
+                F23_選択動画位置 = i
                 Exit For
             End If
         Next
@@ -56,14 +56,14 @@ Public Class F23_動画ファイル再生
     Private Sub F23_位置ボタン状態()
 
         ' The index is zero-based, so position 0 of 3 files shows "1/3".
-        LAB_表示位置.Text = (F23_選択画像位置 + 1).ToString & "/" & PRP_動画ファイルリスト.Count.ToString
+        LAB_表示位置.Text = (F23_選択動画位置 + 1).ToString & "/" & PRP_動画ファイルリスト.Count.ToString
 
         BTN_前の記録.Enabled = False
         BTN_次の記録.Enabled = False
-        If F23_選択画像位置 <> 0 Then
+        If F23_選択動画位置 <> 0 Then
             BTN_前の記録.Enabled = True
         End If
-        If F23_選択画像位置 = PRP_動画ファイルリスト.Count - 1 Then
+        If F23_選択動画位置 = PRP_動画ファイルリスト.Count - 1 Then
         Else
             BTN_次の記録.Enabled = True
         End If
@@ -76,11 +76,11 @@ Public Class F23_動画ファイル再生
     Private Sub F23_表示()
         Try
             AxWindowsMediaPlayer1.Ctlcontrols.stop()
-            AxWindowsMediaPlayer1.URL = PRP_動画ファイルリスト(F23_選択画像位置)
+            AxWindowsMediaPlayer1.URL = PRP_動画ファイルリスト(F23_選択動画位置)
             AxWindowsMediaPlayer1.Ctlcontrols.play()
 
             ' This is raised only when stop, URL and play all succeed.
-            RaiseEvent EVENT_表示動画の変更(F23_選択画像位置)
+            RaiseEvent EVENT_表示動画の変更(F23_選択動画位置)
         Catch ex As Exception
             MessageBox.Show(Me, "エラー MSG=" & ex.Message)
         End Try
@@ -99,7 +99,7 @@ Public Class F23_動画ファイル再生
     Private Sub BTN_前の記録_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_前の記録.Click
         ' There is no bounds check here: the index stays in range only because the Previous button
         ' is disabled at position 0.
-        F23_選択画像位置 = F23_選択画像位置 - 1
+        F23_選択動画位置 = F23_選択動画位置 - 1
         F23_位置ボタン状態()
         F23_表示()
     End Sub
@@ -110,7 +110,7 @@ Public Class F23_動画ファイル再生
     Private Sub BTN_次の記録_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_次の記録.Click
         ' The Next button is disabled at the last position, which is what keeps this index in
         ' range.
-        F23_選択画像位置 = F23_選択画像位置 + 1
+        F23_選択動画位置 = F23_選択動画位置 + 1
         F23_位置ボタン状態()
         F23_表示()
     End Sub
@@ -118,7 +118,7 @@ Public Class F23_動画ファイル再生
     '########################################################################################
     '  連続表示クリック時の処理
     '########################################################################################
-    Private Sub CHK_連続表示_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHK_連続再生.CheckedChanged
+    Private Sub CHK_連続再生_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CHK_連続再生.CheckedChanged
         If CHK_連続再生.Checked = True Then
             CHK_連続再生.BackColor = Color.Yellow
         Else
@@ -140,10 +140,10 @@ Public Class F23_動画ファイル再生
 
             ' State 8 is MediaEnded in the Windows Media Player play-state list. After the last
             ' file the index wraps to 0, so auto-play loops the whole list.
-            If F23_選択画像位置 = PRP_動画ファイルリスト.Count - 1 Then
-                F23_選択画像位置 = 0
+            If F23_選択動画位置 = PRP_動画ファイルリスト.Count - 1 Then
+                F23_選択動画位置 = 0
             Else
-                F23_選択画像位置 = F23_選択画像位置 + 1
+                F23_選択動画位置 = F23_選択動画位置 + 1
             End If
 
             F23_位置ボタン状態()
@@ -154,7 +154,7 @@ Public Class F23_動画ファイル再生
 
                 'NULLを設定しないと表示されないことがある
                 AxWindowsMediaPlayer1.URL = Nothing
-                AxWindowsMediaPlayer1.URL = PRP_動画ファイルリスト(F23_選択画像位置)
+                AxWindowsMediaPlayer1.URL = PRP_動画ファイルリスト(F23_選択動画位置)
 
                 Me.ActiveControl = AxWindowsMediaPlayer1
                 ' Ctrl+P is sent as a keystroke to start playback, so it reaches the player only

@@ -764,11 +764,11 @@ Public Property PRP_日付表示_背景色() As Color
 #End Region
 #Region "　カレンダーデータの表示"
     Private Sub SUB_カレンダーの表示(ByVal 依頼_表示年月 As Date)
-        Dim w_vol As Date
+        Dim w_表示年月 As Date
         Dim w_コントロール名 As String
         ' W_表示月数 is the number of visible months, and the PRP_選択日_日付 setter relies on it.
         W_表示月数 = SET_表示月数_横 * SET_表示月数_縦
-        w_vol = DateSerial(Year(依頼_表示年月), Month(依頼_表示年月), 1)
+        w_表示年月 = DateSerial(Year(依頼_表示年月), Month(依頼_表示年月), 1)
 
         w_コントロール名 = ""
         For ic As Integer = 1 To SET_表示月数_縦
@@ -778,9 +778,9 @@ Public Property PRP_日付表示_背景色() As Color
                 If Controls(w_コントロール名) Is Nothing Then
                     MsgBox("ER")
                 Else
-                    SUB_カレンダーの表示_パネル(Controls(w_コントロール名), w_vol)
+                    SUB_カレンダーの表示_パネル(Controls(w_コントロール名), w_表示年月)
                 End If
-                w_vol = DateAdd(DateInterval.Month, 1, w_vol)
+                w_表示年月 = DateAdd(DateInterval.Month, 1, w_表示年月)
             Next id
         Next ic
 
@@ -939,10 +939,10 @@ way_retry:
             w_lab = CType(sender, Label)
             If w_lab.Text.Length = 0 Then Exit Sub
             Try
-                Dim W_take As Panel = w_lab.Parent
+                Dim W_パネル As Panel = w_lab.Parent
                 ' The tail shows the cell Tag, which is the holiday comment or Nothing. Nothing
                 ' shows as empty.
-                W_take.Controls("LAB_テイル情報").Text = w_lab.Tag
+                W_パネル.Controls("LAB_テイル情報").Text = w_lab.Tag
             Catch ex As Exception
 
             End Try
@@ -955,9 +955,9 @@ way_retry:
             w_lab = CType(sender, Label)
             If w_lab.Text.Length = 0 Then Exit Sub
             Try
-                Dim W_take As Panel = w_lab.Parent
+                Dim W_パネル As Panel = w_lab.Parent
                 ' Leaving a numbered cell clears the tail. Blank cells leave it as is.
-                W_take.Controls("LAB_テイル情報").Text = ""
+                W_パネル.Controls("LAB_テイル情報").Text = ""
             Catch ex As Exception
 
             End Try
@@ -978,10 +978,10 @@ way_retry:
             Exit Sub
         End If
         Try
-            Dim W_take As Panel = w_lab.Parent
+            Dim W_パネル As Panel = w_lab.Parent
             ' The panel Tag holds the 1st of the month it shows, set when the title is written.
             ' The cell text supplies the day.
-            Dim w_日付 As Date = W_take.Tag
+            Dim w_日付 As Date = W_パネル.Tag
             w_日付 = DateSerial(w_日付.Year, w_日付.Month, w_lab.Text)
             ' EVENT_DATE_SELECT fires on every click of a numbered cell. EVENT_DATE_CHANGE follows
             ' only when the date differs from the current selection.
@@ -1009,8 +1009,8 @@ way_retry:
             Exit Sub
         End If
         Try
-            Dim W_take As Panel = w_lab.Parent
-            Dim w_日付 As Date = W_take.Tag
+            Dim W_パネル As Panel = w_lab.Parent
+            Dim w_日付 As Date = W_パネル.Tag
             w_日付 = DateSerial(w_日付.Year, w_日付.Month, w_lab.Text)
             ' A double-click is preceded by a Click, which has usually already moved the
             ' selection. In that case only EVENT_DATE_DOUBLECLICK is raised here.
@@ -1069,10 +1069,10 @@ way_retry:
         ' old holiday comment.
         ToolTip_ツールチップ.RemoveAll()
 
-        Dim w_vol As Date
+        Dim w_表示年月 As Date
         Dim w_コントロール名 As String
         W_表示月数 = SET_表示月数_横 * SET_表示月数_縦
-        w_vol = DateSerial(PRP_表示開始年月.Year, PRP_表示開始年月.Month, 1)
+        w_表示年月 = DateSerial(PRP_表示開始年月.Year, PRP_表示開始年月.Month, 1)
 
         w_コントロール名 = ""
         For ic As Integer = 1 To SET_表示月数_縦
@@ -1081,9 +1081,9 @@ way_retry:
                 If Controls(w_コントロール名) Is Nothing Then
                     MsgBox("ER")
                 Else
-                    SUB_祝日の表示_パネル(Controls(w_コントロール名), w_vol)
+                    SUB_祝日の表示_パネル(Controls(w_コントロール名), w_表示年月)
                 End If
-                w_vol = DateAdd(DateInterval.Month, 1, w_vol)
+                w_表示年月 = DateAdd(DateInterval.Month, 1, w_表示年月)
             Next id
         Next ic
     End Sub

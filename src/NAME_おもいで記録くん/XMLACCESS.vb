@@ -6,7 +6,7 @@ Public Class XMLACCESS
     ''' <summary>
     ''' テーブルをスキーマ付きXMLでファイルに書き込む
     ''' </summary>
-    Public Sub XMLCRATE(ByVal 依頼_テーブル As DataTable, ByVal 依頼_ファイル As String)
+    Public Sub XMLCREATE(ByVal 依頼_テーブル As DataTable, ByVal 依頼_ファイル As String)
         依頼_テーブル.WriteXml(依頼_ファイル, XmlWriteMode.WriteSchema)
     End Sub
 

@@ -72,7 +72,7 @@ Friend Module UI
         For Each day As Date In days
             table.Rows.Add(day, day.Year, day.ToString("yyyy/MM/dd"), "記録" & day.ToString("yyyyMMdd"), "", "")
         Next
-        Call New XMLACCESS().XMLCRATE(table, DataFile)
+        Call New XMLACCESS().XMLCREATE(table, DataFile)
     End Sub
 
     Function Titles(ByVal main As F10_記録メイン) As String()
